@@ -41,80 +41,80 @@ Public Class SetupTests
     <Fact>
     Public Sub StartShowsLicencePageCentred()
         OnUiThread(Sub()
-                        Dim f = WindowsApplication1.My.MyProject.Forms.frmStart
-                        f.Show()
-                        Application.DoEvents()
-                        Dim area = Screen.FromControl(f).WorkingArea
-                        Assert.Equal("""PressTheDoor"" Setup", f.Text)
-                        Assert.InRange(f.Left + f.Width \ 2 - (area.Left + area.Width \ 2), -2, 2)
-                        Assert.InRange(f.Top + f.Height \ 2 - (area.Top + area.Height \ 2), -2, 2)
-                        Assert.Equal(New Drawing.Size(169, 300), f.PictureBox1.Image.Size)
-                        Assert.Contains("CONTRATTO DI LICENZA", f.txtLicenza.Text)
-                        Assert.True(f.chkAccept.Visible)
-                        Assert.False(f.cmdAvanti.Enabled)
+                       Dim f = WindowsApplication1.My.MyProject.Forms.frmStart
+                       f.Show()
+                       Application.DoEvents()
+                       Dim area = Screen.FromControl(f).WorkingArea
+                       Assert.Equal("""PressTheDoor"" Setup", f.Text)
+                       Assert.InRange(f.Left + f.Width \ 2 - (area.Left + area.Width \ 2), -2, 2)
+                       Assert.InRange(f.Top + f.Height \ 2 - (area.Top + area.Height \ 2), -2, 2)
+                       Assert.Equal(New Drawing.Size(169, 300), f.PictureBox1.Image.Size)
+                       Assert.Contains("CONTRATTO DI LICENZA", f.txtLicenza.Text)
+                       Assert.True(f.chkAccept.Visible)
+                       Assert.False(f.cmdAvanti.Enabled)
                     End Sub)
     End Sub
 
     <Fact>
     Public Sub AccettoEnablesAndDisablesAvanti()
         OnUiThread(Sub()
-                        Dim f = WindowsApplication1.My.MyProject.Forms.frmStart
-                        f.Show()
-                        Assert.False(f.cmdAvanti.Enabled)
-                        f.chkAccept.Checked = True
-                        Assert.True(f.cmdAvanti.Enabled)
-                        f.chkAccept.Checked = False
-                        Assert.False(f.cmdAvanti.Enabled)
+                       Dim f = WindowsApplication1.My.MyProject.Forms.frmStart
+                       f.Show()
+                       Assert.False(f.cmdAvanti.Enabled)
+                       f.chkAccept.Checked = True
+                       Assert.True(f.cmdAvanti.Enabled)
+                       f.chkAccept.Checked = False
+                       Assert.False(f.cmdAvanti.Enabled)
                     End Sub)
     End Sub
 
     <Fact>
     Public Sub FirstAvantiShowsOptionsPage()
         OnUiThread(Sub()
-                        Dim forms = WindowsApplication1.My.MyProject.Forms
-                        Dim f = forms.frmStart
-                        f.Show()
-                        f.chkAccept.Checked = True
-                        f.cmdAvanti.PerformClick()
-                        Assert.False(f.txtLicenza.Visible)
-                        Assert.False(f.chkAccept.Visible)
-                        Assert.True(f.lblPercorso.Visible)
-                        Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.Personal), f.lblperc.Text)
-                        Assert.True(f.chkDesk.Visible)
-                        Assert.True(f.chkAvvia.Visible)
-                        Assert.False(forms.frmINS.Visible)
+                       Dim forms = WindowsApplication1.My.MyProject.Forms
+                       Dim f = forms.frmStart
+                       f.Show()
+                       f.chkAccept.Checked = True
+                       f.cmdAvanti.PerformClick()
+                       Assert.False(f.txtLicenza.Visible)
+                       Assert.False(f.chkAccept.Visible)
+                       Assert.True(f.lblPercorso.Visible)
+                       Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.Personal), f.lblperc.Text)
+                       Assert.True(f.chkDesk.Visible)
+                       Assert.True(f.chkAvvia.Visible)
+                       Assert.False(forms.frmINS.Visible)
                     End Sub)
     End Sub
 
     <Fact>
     Public Sub SecondAvantiDownloadsMakesShortcutAndShowsFinishPage()
         OnUiThread(Sub()
-                        Dim forms = WindowsApplication1.My.MyProject.Forms
-                        Dim f = forms.frmStart
-                        f.perc = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-                        Directory.CreateDirectory(f.perc)
-                        Dim link = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "PressTheDoor.lnk")
-                        File.Delete(link)
-                        f.Show()
-                        f.chkAccept.Checked = True
-                        f.cmdAvanti.PerformClick()
-                        f.chkDesk.Checked = True
-                        f.cmdAvanti.PerformClick()
-                        Assert.True(forms.frmINS.Visible)
-                        Assert.False(f.Visible)
-                        Dim limit = DateTime.Now.AddSeconds(60)
-                        Do While forms.frmINS.stato = 0 AndAlso DateTime.Now < limit
-                            Application.DoEvents()
-                            Thread.Sleep(10)
-                        Loop
-                        Dim served = New WebClient().DownloadData("http://ptd.example/ptd/pressthedoor.exe")
-                        Assert.Equal(served, File.ReadAllBytes(Path.Combine(f.perc, "PressTheDoor.exe")))
-                        Assert.Equal(100, forms.frmINS.ProgressBar1.Value)
-                        Assert.EndsWith("MB", forms.frmINS.lblcapienza.Text)
-                        Assert.Contains("TargetPath=" & f.perc & "\PressTheDoor.exe", File.ReadAllLines(link))
-                        Assert.False(forms.frmINS.Visible)
-                        Assert.True(f.lblFine.Visible)
-                        Assert.Equal("&Esci", f.cmdAvanti.Text)
+                       Dim forms = WindowsApplication1.My.MyProject.Forms
+                       Dim f = forms.frmStart
+                       f.perc = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+                       Directory.CreateDirectory(f.perc)
+                       Dim link = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "PressTheDoor.lnk")
+                       File.Delete(link)
+                       f.Show()
+                       f.chkAccept.Checked = True
+                       f.cmdAvanti.PerformClick()
+                       f.chkDesk.Checked = True
+                       f.cmdAvanti.PerformClick()
+                       Assert.True(forms.frmINS.Visible)
+                       Assert.False(f.Visible)
+                       Dim limit = DateTime.Now.AddSeconds(60)
+                       Do While forms.frmINS.stato = 0 AndAlso DateTime.Now < limit
+                           Application.DoEvents()
+                           Thread.Sleep(10)
+                       Loop
+                       Dim served = New WebClient().DownloadData("http://ptd.example/ptd/pressthedoor.exe")
+                       Assert.Equal(served, File.ReadAllBytes(Path.Combine(f.perc, "PressTheDoor.exe")))
+                       Assert.Equal(100, forms.frmINS.ProgressBar1.Value)
+                       Assert.EndsWith("MB", forms.frmINS.lblcapienza.Text)
+                       Assert.Contains("TargetPath=" & f.perc & "\PressTheDoor.exe", File.ReadAllLines(link))
+                       Assert.False(forms.frmINS.Visible)
+                       Assert.True(f.lblFine.Visible)
+                       Assert.Equal("&Esci", f.cmdAvanti.Text)
                     End Sub)
     End Sub
 End Class
