@@ -36,6 +36,7 @@ Public Class frmINS
     Private Sub downloader_DownloadFileComplete(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downloader.DownloadFileCompleted
         b1 = 0
         b2 = 0
+        If e.Error IsNot Nothing Then Exit Sub
         stato = stato + 1
         If frmStart.collegamento = True Then
             Dim shortcut As IWshRuntimeLibrary.IWshShortcut
@@ -62,7 +63,7 @@ Public Class frmINS
         End If
     End Sub
 
-    Private Sub downloader_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downloader.Disposed
-        MsgBox("Impossibile scaricare il file!!!")
+    Private Sub downloader_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downloader.DownloadFileCompleted
+        If e.Error IsNot Nothing Then MsgBox("Impossibile scaricare il file!!!")
     End Sub
 End Class

@@ -47,7 +47,7 @@ Public Class frmStart
         If frmINS.stato = 0 Then
             Try
                 ' Runs on every click while stato is 0. A failed ping ends the whole program.
-                My.Computer.Network.Ping("www.setupsite.example")
+                If Not My.Computer.Network.Ping("www.setupsite.example") Then Throw New Net.NetworkInformation.PingException("www.setupsite.example")
             Catch ex As Exception
                 MsgBox("Impossibile connettersi ad internet!! Verifica la tua connessione e riprova.", MsgBoxStyle.Critical)
                 End

@@ -117,4 +117,38 @@ Public Class SetupTests
                        Assert.Equal("&Esci", f.cmdAvanti.Text)
                     End Sub)
     End Sub
+    <Fact>
+    Public Sub FailedDownloadShowsMessageAndInstallsNothing()
+        OnUiThread(Sub()
+                       Dim forms = WindowsApplication1.My.MyProject.Forms
+                       Dim f = forms.frmStart
+                       f.perc = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+                       Dim link = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "PressTheDoor.lnk")
+                       File.Delete(link)
+                       Dim boxes = 0
+                       Dim closer As New Windows.Forms.Timer With {.Interval = 50}
+                       AddHandler closer.Tick, Sub()
+                                                   For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot f AndAlso o IsNot forms.frmINS).ToList()
+                                                       boxes += 1
+                                                       box.Close()
+                                                   Next
+                                               End Sub
+                       closer.Start()
+                       f.Show()
+                       f.chkAccept.Checked = True
+                       f.cmdAvanti.PerformClick()
+                       f.chkDesk.Checked = True
+                       f.cmdAvanti.PerformClick()
+                       Dim limit = DateTime.Now.AddSeconds(60)
+                       Do While boxes = 0 AndAlso forms.frmINS.stato = 0 AndAlso DateTime.Now < limit
+                           Application.DoEvents()
+                           Thread.Sleep(10)
+                       Loop
+                       closer.Stop()
+                       Assert.Equal(1, boxes)
+                       Assert.Equal(0, forms.frmINS.stato)
+                       Assert.False(File.Exists(link))
+                       Assert.False(f.Visible)
+                    End Sub)
+    End Sub
 End Class
