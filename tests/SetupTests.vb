@@ -38,6 +38,24 @@ Public Class SetupTests
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
+    ' Accepts the licence, ticks the desktop shortcut on the options page and starts the download.
+    Private Shared Sub StartDownloadWithShortcut(ByVal f As WindowsApplication1.frmStart)
+        f.Show()
+        f.chkAccept.Checked = True
+        f.cmdAvanti.PerformClick()
+        f.chkDesk.Checked = True
+        f.cmdAvanti.PerformClick()
+    End Sub
+
+    ' Takes back the forms' events, as Application.Run would, until done holds or a minute passes.
+    Private Shared Sub PumpUntil(ByVal done As Func(Of Boolean))
+        Dim limit = DateTime.Now.AddSeconds(60)
+        Do While Not done() AndAlso DateTime.Now < limit
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
     <Fact>
     Public Sub StartShowsLicencePageCentred()
         OnUiThread(Sub()
@@ -95,18 +113,10 @@ Public Class SetupTests
                        Directory.CreateDirectory(f.perc)
                        Dim link = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "PressTheDoor.lnk")
                        File.Delete(link)
-                       f.Show()
-                       f.chkAccept.Checked = True
-                       f.cmdAvanti.PerformClick()
-                       f.chkDesk.Checked = True
-                       f.cmdAvanti.PerformClick()
+                       StartDownloadWithShortcut(f)
                        Assert.True(forms.frmINS.Visible)
                        Assert.False(f.Visible)
-                       Dim limit = DateTime.Now.AddSeconds(60)
-                       Do While forms.frmINS.stato = 0 AndAlso DateTime.Now < limit
-                           Application.DoEvents()
-                           Thread.Sleep(10)
-                       Loop
+                       PumpUntil(Function() forms.frmINS.stato <> 0)
                        Dim served = New WebClient().DownloadData("http://ptd.example/ptd/pressthedoor.exe")
                        Assert.Equal(served, File.ReadAllBytes(Path.Combine(f.perc, "PressTheDoor.exe")))
                        Assert.Equal(100, forms.frmINS.ProgressBar1.Value)
@@ -117,6 +127,7 @@ Public Class SetupTests
                        Assert.Equal("&Esci", f.cmdAvanti.Text)
                     End Sub)
     End Sub
+
     <Fact>
     Public Sub FailedDownloadShowsMessageAndInstallsNothing()
         OnUiThread(Sub()
@@ -134,16 +145,8 @@ Public Class SetupTests
                                                    Next
                                                End Sub
                        closer.Start()
-                       f.Show()
-                       f.chkAccept.Checked = True
-                       f.cmdAvanti.PerformClick()
-                       f.chkDesk.Checked = True
-                       f.cmdAvanti.PerformClick()
-                       Dim limit = DateTime.Now.AddSeconds(60)
-                       Do While boxes = 0 AndAlso forms.frmINS.stato = 0 AndAlso DateTime.Now < limit
-                           Application.DoEvents()
-                           Thread.Sleep(10)
-                       Loop
+                       StartDownloadWithShortcut(f)
+                       PumpUntil(Function() boxes <> 0 OrElse forms.frmINS.stato <> 0)
                        closer.Stop()
                        Assert.Equal(1, boxes)
                        Assert.Equal(0, forms.frmINS.stato)
