@@ -91,10 +91,9 @@ Public Class frmStart
     End Sub
 
     ''' <summary>
-    ''' This handles VisibleChanged, not Click, so lblperc is refilled whenever the path label is
-    ''' shown or hidden.
+    ''' Refills lblperc whenever the path label is shown or hidden.
     ''' </summary>
-    Private Sub lblPercorso_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPercorso.VisibleChanged
+    Private Sub lblPercorso_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPercorso.VisibleChanged
         lblperc.Text = perc
     End Sub
 
@@ -115,10 +114,9 @@ Public Class frmStart
     End Sub
 
     ''' <summary>
-    ''' This handles VisibleChanged, so it runs on both hide and show. Only when stato is 1 does it
-    ''' switch to the finish page.
+    ''' Runs on both hide and show. Only when stato is 1 does it switch to the finish page.
     ''' </summary>
-    Private Sub frmStart_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub frmStart_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If frmINS.stato = 1 Then
             txtLicenza.Hide()
             chkAccept.Hide()
